@@ -7,7 +7,7 @@ root=$(cd "$(dirname "$0")" && pwd)
 export LANG=th_TH.UTF-8 MONO_IOMAP=all
 
 need=()
-for p in mono-devel libmono-system-windows-forms4.0-cil libmono-i18n4.0-all xvfb mariadb-server; do
+for p in mono-devel libmono-system-windows-forms4.0-cil libmono-i18n4.0-all xvfb mariadb-server fonts-thai-tlwg; do
   dpkg -s "$p" >/dev/null 2>&1 || need+=("$p")
 done
 if [ ${#need[@]} -gt 0 ]; then
@@ -16,10 +16,10 @@ if [ ${#need[@]} -gt 0 ]; then
 fi
 
 # MariaDB on 127.0.0.1:3306 stands for the JHCIS MySQL server.
-if ! mysqladmin ping --silent 2>/dev/null; then
+if ! mysqladmin ping --silent >/dev/null 2>&1; then
   mkdir -p /run/mysqld && chown mysql:mysql /run/mysqld
   (setsid mysqld_safe --bind-address=127.0.0.1 --port=3306 >/dev/null 2>&1 &)
-  for _ in $(seq 60); do mysqladmin ping --silent 2>/dev/null && break; sleep 1; done
+  for _ in $(seq 60); do mysqladmin ping --silent >/dev/null 2>&1 && break; sleep 1; done
 fi
 mysql -uroot <<'SQL'
 CREATE DATABASE IF NOT EXISTS jhcis CHARACTER SET utf8mb4;

@@ -282,6 +282,7 @@ Public Class Frm_RPST_TO_Text
                 tmplabelfile = rs4.Substring(9, rs4.Length - 9)
             End If
         End While
+        d4.Close()
 
         If MessageBox.Show("ต้องการส่งออกข้อมูลไปที่ " & tmplocationexport & "\" & tmplabelfile & "" & CInt(ComboBox1.Text) - 543 & "" & tmpmmtext & ".TXT" & " หรือไม่", "คำยืนยัน", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = System.Windows.Forms.DialogResult.Yes Then
             Dim TCmd As New SqlCommand

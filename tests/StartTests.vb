@@ -28,7 +28,7 @@ Public Class StartTests
         setting.TextBox3.Text = "ผู้ใช้"
         setting.TextBox4.Text = "secret"
         setting.TextBox5.Text = "99999"
-        WithDialog(Sub(d) Press(d, "OK"), Sub() setting.Button1.PerformClick())
+        WithDialogs(Sub() setting.Button1.PerformClick(), Sub(d) Press(d, "OK"))
         setting.Close()
 
         Dim lines = IO.File.ReadAllLines("C:/IxvaRen/SSO_Connect.txt", Text.Encoding.GetEncoding(874))

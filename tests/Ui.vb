@@ -1,5 +1,3 @@
-Imports System.Reflection
-
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
 ''' <summary>
@@ -8,16 +6,19 @@ Imports System.Reflection
 Friend Module Ui
 
     ''' <summary>
-    ''' Runs act; the first modal dialog that it opens is handed to answer from a timer that ticks
-    ''' inside the dialog's own message loop.
+    ''' Runs act; the modal dialogs that it opens are handed, one each in turn, to answers, from a
+    ''' timer that ticks inside the dialogs' own message loops.
     ''' </summary>
-    Sub WithDialog(ByVal answer As Action(Of Form), ByVal act As Action)
+    Sub WithDialogs(ByVal act As Action, ParamArray answers As Action(Of Form)())
+        Dim n As Integer = 0
+        Dim answered As Form = Nothing
         Dim t As New Timer With {.Interval = 200}
         AddHandler t.Tick, Sub()
                                For Each f As Form In Application.OpenForms
-                                   If f.Modal AndAlso f.Visible Then
-                                       t.Stop()
-                                       answer(f)
+                                   If f.Modal AndAlso f.Visible AndAlso f IsNot answered AndAlso n < answers.Length Then
+                                       answered = f
+                                       n += 1
+                                       answers(n - 1)(f)
                                        Exit For
                                    End If
                                Next
@@ -25,6 +26,7 @@ Friend Module Ui
         t.Start()
         act()
         t.Stop()
+        Assert.Equal(answers.Length, n)
     End Sub
 
     ''' <summary>Clicks the button of a dialog whose text is one of texts.</summary>
