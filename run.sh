@@ -27,8 +27,23 @@ CREATE USER IF NOT EXISTS 'jhcis'@'localhost' IDENTIFIED BY 'jhcis';
 CREATE USER IF NOT EXISTS 'jhcis'@'127.0.0.1' IDENTIFIED BY 'jhcis';
 GRANT ALL ON jhcis.* TO 'jhcis'@'localhost';
 GRANT ALL ON jhcis.* TO 'jhcis'@'127.0.0.1';
+CREATE DATABASE IF NOT EXISTS ATM43 CHARACTER SET utf8mb4;
+CREATE USER IF NOT EXISTS 'homc'@'localhost' IDENTIFIED BY 'homc';
+CREATE USER IF NOT EXISTS 'homc'@'127.0.0.1' IDENTIFIED BY 'homc';
+GRANT ALL ON ATM43.* TO 'homc'@'localhost';
+GRANT ALL ON ATM43.* TO 'homc'@'127.0.0.1';
 SQL
 mysql -uroot jhcis < "$root/stubs/jhcis.sql"
+if [ "$(mysql -uroot -N -e "SELECT COUNT(*) FROM information_schema.tables WHERE table_schema='ATM43'")" = 0 ]; then
+  mysql -uroot --init-command="SET sql_mode='ANSI_QUOTES'" ATM43 < "$root/sql/claim.sql"
+fi
+
+# The SQL Server stand-in on 127.0.0.1:1433, stopped again when this script ends.
+dotnet build -nologo -v q "$root/stubs/SqlServer/SqlServerStandIn.vbproj" >/dev/null
+mono "$root/stubs/SqlServer/bin/Debug/net48/SqlServerStandIn.exe" >/dev/null &
+standin=$!
+trap 'kill $standin 2>/dev/null' EXIT
+sleep 1
 
 if [ -z "${DISPLAY:-}" ]; then
   export DISPLAY=:99
@@ -56,7 +71,7 @@ case "${1:-}" in
     mkdir -p "$root/work/C:/IxvaRen" "$root/work/D:/SSOP_RPST"
     cp -n "$root"/src/IxvaRen/* "$root/work/C:/IxvaRen/"
     cd "$root/work"
-    exec mono "$root/src/bin/Debug/net48/BillPriceSSCDRPST.exe" "$@"
+    mono "$root/src/bin/Debug/net48/BillPriceSSCDRPST.exe" "$@"
     ;;
   *) echo "usage: ./run.sh test | ./run.sh start [args]" >&2; exit 2 ;;
 esac

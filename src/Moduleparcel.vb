@@ -1,8 +1,8 @@
 Imports System.Data.SqlClient
 
 Module Moduleparcel
-    Private tmpHOMC As String = "Data Source=192.168.100.16;Initial Catalog=CALROTRO;Persist Security Info=True;User ID=homc;Password=YOUR_PASSWORD"
-    Private tmpWEBKRABI As String = "Data Source=192.168.100.16;Initial Catalog=ATM43;User ID=homc;Password=YOUR_PASSWORD"
+    Private tmpHOMC As String = My.Settings.HOMC
+    Private tmpWEBKRABI As String = My.Settings.WEBKRABI
     ''' <summary>
     ''' Overwrites the command's type, text and connection, but keeps any parameters already added
     ''' to Comm.

@@ -50,6 +50,17 @@ Friend Module Ui
         Next
     End Sub
 
+    ''' <summary>
+    ''' Hands the program the settings of its app.config (this assembly's config here): under the
+    ''' test runner, Mono's settings provider reads the runner's config instead.
+    ''' </summary>
+    Sub UseProgramSettings()
+        Dim section = CType(Configuration.ConfigurationManager.GetSection("applicationSettings/BillPrice_SSCD_RPST.My.MySettings"), Configuration.ClientSettingsSection)
+        For Each s As Configuration.SettingElement In section.Settings
+            Global.BillPrice_SSCD_RPST.My.MySettings.Default(s.Name) = s.Value.ValueXml.InnerText
+        Next
+    End Sub
+
     ''' <summary>The MDI child of type T that a menu click opened.</summary>
     Function Child(Of T As Form)(ByVal main As Form) As T
         Return main.MdiChildren.OfType(Of T)().Last()

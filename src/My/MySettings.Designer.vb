@@ -43,6 +43,24 @@ Namespace My
                 Return defaultInstance
             End Get
         End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(), _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), _
+         Global.System.Configuration.DefaultSettingValueAttribute("Data Source=192.168.100.16;Initial Catalog=CALROTRO;Persist Security Info=True;User ID=homc;Password=YOUR_PASSWORD")> _
+        Public ReadOnly Property HOMC() As String
+            Get
+                Return CType(Me("HOMC"), String)
+            End Get
+        End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(), _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), _
+         Global.System.Configuration.DefaultSettingValueAttribute("Data Source=192.168.100.16;Initial Catalog=ATM43;User ID=homc;Password=YOUR_PASSWORD")> _
+        Public ReadOnly Property WEBKRABI() As String
+            Get
+                Return CType(Me("WEBKRABI"), String)
+            End Get
+        End Property
     End Class
 
     <Global.Microsoft.VisualBasic.HideModuleNameAttribute(), _
