@@ -34,6 +34,10 @@ Public Class Frm_Main
         frm.Show()
     End Sub
 
+    Private Sub Frm_Main_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        If My.Application.CommandLineArgs.Contains("/admin") Then AdminToolsToolStripMenuItem.Enabled = True
+    End Sub
+
     Private Sub AdminToolsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AdminToolsToolStripMenuItem.Click
 
     End Sub

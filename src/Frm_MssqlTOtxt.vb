@@ -744,9 +744,8 @@ Public Class Frm_MssqlTOtxt
         Filestream2.Close()
         Filestream.Close()
         Dim StreamReader As System.IO.StreamReader
-        ' This lowercase name opens the same file as the uppercase one written above, because
-        ' Windows paths are case-insensitive by default.
-        Filestream3 = New System.IO.FileStream("" & strFolder & "\" & "billtran" & Val(DateTimePicker1.Value.Date.ToString("yyyyMMdd")) - 5430000 & ".TXT", IO.FileMode.Open, IO.FileAccess.Read)
+        ' The same name as the file written above, so the checksum goes into that file on any host.
+        Filestream3 = New System.IO.FileStream("" & strFolder & "\" & "BILLTRAN" & Val(DateTimePicker1.Value.Date.ToString("yyyyMMdd")) - 5430000 & ".TXT", IO.FileMode.Open, IO.FileAccess.Read)
         StreamReader = New System.IO.StreamReader(Filestream3, System.Text.Encoding.GetEncoding(874))
 
         While Not StreamReader.EndOfStream
@@ -761,7 +760,7 @@ Public Class Frm_MssqlTOtxt
         'Export file
         Dim writer As System.IO.StreamWriter
         Dim outFile As FileInfo
-        outFile = New System.IO.FileInfo("" & strFolder & "\" & "billtran" & Val(DateTimePicker1.Value.Date.ToString("yyyyMMdd")) - 5430000 & ".TXT")
+        outFile = New System.IO.FileInfo("" & strFolder & "\" & "BILLTRAN" & Val(DateTimePicker1.Value.Date.ToString("yyyyMMdd")) - 5430000 & ".TXT")
         writer = outFile.AppendText
         ' Write, not WriteLine, so the file ends right after the checksum line with no newline.
         writer.Write("<?EndNote Checksum=" & Chr(34) & MD5Checksum & Chr(34) & "?>")
@@ -1004,7 +1003,7 @@ Public Class Frm_MssqlTOtxt
         Filestream2.Close()
         Filestream.Close()
         Dim StreamReader As System.IO.StreamReader
-        Filestream3 = New System.IO.FileStream("" & strFolder & "\" & "billdisp" & Val(DateTimePicker1.Value.Date.ToString("yyyyMMdd")) - 5430000 & ".TXT", IO.FileMode.Open, IO.FileAccess.Read)
+        Filestream3 = New System.IO.FileStream("" & strFolder & "\" & "BILLDISP" & Val(DateTimePicker1.Value.Date.ToString("yyyyMMdd")) - 5430000 & ".TXT", IO.FileMode.Open, IO.FileAccess.Read)
         StreamReader = New System.IO.StreamReader(Filestream3, System.Text.Encoding.GetEncoding(874))
 
         While Not StreamReader.EndOfStream
@@ -1019,7 +1018,7 @@ Public Class Frm_MssqlTOtxt
         'Export file
         Dim writer As System.IO.StreamWriter
         Dim outFile As FileInfo
-        outFile = New System.IO.FileInfo("" & strFolder & "\" & "billdisp" & Val(DateTimePicker1.Value.Date.ToString("yyyyMMdd")) - 5430000 & ".TXT")
+        outFile = New System.IO.FileInfo("" & strFolder & "\" & "BILLDISP" & Val(DateTimePicker1.Value.Date.ToString("yyyyMMdd")) - 5430000 & ".TXT")
         writer = outFile.AppendText
         ' The checksum line is appended after hashing, with no trailing newline.
         writer.Write("<?EndNote Checksum=" & Chr(34) & MD5Checksum & Chr(34) & "?>")

@@ -1,4 +1,3 @@
-Imports MySql.Data.MySqlClient
 Imports BillPrice_SSCD_RPST
 
 ''' <summary>
@@ -6,40 +5,28 @@ Imports BillPrice_SSCD_RPST
 ''' </summary>
 Public Class ExportTests
 
-    Private Shared Sub Jhcis(ByVal sql As String, ParamArray values As Object())
-        Using con As New MySqlConnection("Server=127.0.0.1;Database=jhcis;User ID=jhcis;Password=jhcis;charset=utf8")
-            con.Open()
-            Dim cmd As New MySqlCommand(sql, con)
-            For i = 0 To values.Length - 1
-                cmd.Parameters.AddWithValue("@p" & i, values(i))
-            Next
-            cmd.ExecuteNonQuery()
-        End Using
-    End Sub
-
     ''' <summary>
     ''' One SSO visit in March 2024 with one drug and one diagnosis, one in April 2024, and one in
     ''' March under another right, which the filter leaves out.
     ''' </summary>
     Private Shared Sub PutVisits()
         For Each t In {"visit", "person", "cright", "visitdrug", "cdrug", "visitdiag", "cdrugunitsell"}
-            Jhcis("DELETE FROM " & t)
+            Maria("jhcis", "DELETE FROM " & t)
         Next
-        Jhcis("INSERT INTO cright VALUES (@p0, @p1), (@p2, @p3)", "17", "4200", "89", "1000")
-        Jhcis("INSERT INTO person VALUES (@p0, @p1, @p2, @p3, @p4), (@p0, @p5, @p6, @p7, @p8)", "10738", 1, "สมชาย", "ใจดี", "3810100000011", 2, "สมหญิง", "รักดี", "3810100000022")
-        Jhcis("INSERT INTO cdrugunitsell VALUES (@p0, @p1)", "01", "เม็ด")
-        Jhcis("INSERT INTO cdrug VALUES (@p0, @p1, @p2, @p3, @p4, @p5, @p6)", "D001", "100000000000000000000001", "T001", "พาราเซตามอล 500 มก.", "01", "3", "01")
-        Jhcis("INSERT INTO visit VALUES (@p0, 1, @p1, @p2, @p3, @p4, @p5, @p6)", 101, "2024-03-15", "09:00:00", "09:30:00", "17", "10738", 150.5D)
-        Jhcis("INSERT INTO visit VALUES (@p0, 2, @p1, @p2, @p3, @p4, @p5, @p6)", 102, "2024-04-02", "10:00:00", "10:20:00", "17", "10738", 80D)
-        Jhcis("INSERT INTO visit VALUES (@p0, 2, @p1, @p2, @p3, @p4, @p5, @p6)", 103, "2024-03-20", "10:00:00", "10:20:00", "89", "10738", 60D)
+        Maria("jhcis", "INSERT INTO cright VALUES (@p0, @p1), (@p2, @p3)", "17", "4200", "89", "1000")
+        Maria("jhcis", "INSERT INTO person VALUES (@p0, @p1, @p2, @p3, @p4), (@p0, @p5, @p6, @p7, @p8)", "10738", 1, "สมชาย", "ใจดี", "3810100000011", 2, "สมหญิง", "รักดี", "3810100000022")
+        Maria("jhcis", "INSERT INTO cdrugunitsell VALUES (@p0, @p1)", "01", "เม็ด")
+        Maria("jhcis", "INSERT INTO cdrug VALUES (@p0, @p1, @p2, @p3, @p4, @p5, @p6)", "D001", "100000000000000000000001", "T001", "พาราเซตามอล 500 มก.", "01", "3", "01")
+        Maria("jhcis", "INSERT INTO visit VALUES (@p0, 1, @p1, @p2, @p3, @p4, @p5, @p6)", 101, "2024-03-15", "09:00:00", "09:30:00", "17", "10738", 150.5D)
+        Maria("jhcis", "INSERT INTO visit VALUES (@p0, 2, @p1, @p2, @p3, @p4, @p5, @p6)", 102, "2024-04-02", "10:00:00", "10:20:00", "17", "10738", 80D)
+        Maria("jhcis", "INSERT INTO visit VALUES (@p0, 2, @p1, @p2, @p3, @p4, @p5, @p6)", 103, "2024-03-20", "10:00:00", "10:20:00", "89", "10738", 60D)
         For Each v In {101, 102, 103}
-            Jhcis("INSERT INTO visitdrug VALUES (@p0, @p1, @p2, @p3, @p4)", v, "D001", "1x3 pc", 10D, 1.5D)
-            Jhcis("INSERT INTO visitdiag VALUES (@p0, @p1, @p2, @p3, @p4, @p5)", v, "J00", "0", "01", "1234567890123", New DateTime(2024, 3, 15, 10, 20, 30))
+            Maria("jhcis", "INSERT INTO visitdrug VALUES (@p0, @p1, @p2, @p3, @p4)", v, "D001", "1x3 pc", 10D, 1.5D)
+            Maria("jhcis", "INSERT INTO visitdiag VALUES (@p0, @p1, @p2, @p3, @p4, @p5)", v, "J00", "0", "01", "1234567890123", New DateTime(2024, 3, 15, 10, 20, 30))
         Next
     End Sub
 
     Private Shared Function OpenExport(ByVal main As Frm_Main) As Frm_RPST_TO_Text
-        main.Show()
         main.JHCISToTxtToolStripMenuItem.PerformClick()
         Dim frm = Child(Of Frm_RPST_TO_Text)(main)
         frm.ComboBox1.Text = "2567"
@@ -51,7 +38,7 @@ Public Class ExportTests
     Sub Run_ListsTheMonthsVisits()
         ResetIxvaRen()
         PutVisits()
-        Dim main As New Frm_Main()
+        Dim main = StartWith()
         Dim frm = OpenExport(main)
         frm.Button1.PerformClick()
         Dim rows = CType(frm.DataGridView1.DataSource, DataTable).Rows
@@ -70,7 +57,7 @@ Public Class ExportTests
         Dim folder = IO.Path.GetFullPath("export")
         IO.Directory.CreateDirectory(folder)
         IO.File.Delete(folder & "/10738202403.TXT")
-        Dim main As New Frm_Main()
+        Dim main = StartWith()
         Dim frm = OpenExport(main)
         frm.folderDlg.SelectedPath = folder
         WithDialogs(Sub() frm.Button2.PerformClick(),

@@ -5,6 +5,7 @@ Public Class StartTests
 
     <Fact>
     Sub Start_MakesMainFormWithItsMenus()
+        SetCommandLine()
         Dim app As New Global.BillPrice_SSCD_RPST.My.MyApplication()
         GetType(Global.BillPrice_SSCD_RPST.My.MyApplication).GetMethod("OnCreateMainForm", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(app, Nothing)
         Dim main = CType(GetType(Global.BillPrice_SSCD_RPST.My.MyApplication).GetProperty("MainForm", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(app), Frm_Main)
@@ -17,10 +18,19 @@ Public Class StartTests
     End Sub
 
     <Fact>
+    Sub AdminTools_EnabledOnlyByTheAdminArgument()
+        Dim main = StartWith("/other")
+        Assert.False(main.AdminToolsToolStripMenuItem.Enabled)
+        main.Close()
+        main = StartWith("/admin")
+        Assert.True(main.AdminToolsToolStripMenuItem.Enabled)
+        main.Close()
+    End Sub
+
+    <Fact>
     Sub Setting_SavesTypedValuesAndShowsThemAgain()
         ResetIxvaRen()
-        Dim main As New Frm_Main()
-        main.Show()
+        Dim main = StartWith()
         main.SetupToolStripMenuItem.PerformClick()
         Dim setting = Child(Of Frm_Connextdatadass)(main)
         setting.TextBox1.Text = "127.0.0.9"

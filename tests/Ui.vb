@@ -1,3 +1,6 @@
+Imports MySql.Data.MySqlClient
+Imports BillPrice_SSCD_RPST
+
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
 ''' <summary>
@@ -60,6 +63,36 @@ Friend Module Ui
             Global.BillPrice_SSCD_RPST.My.MySettings.Default(s.Name) = s.Value.ValueXml.InnerText
         Next
     End Sub
+
+    ''' <summary>
+    ''' Runs sql with values as @p0, @p1, … on a MariaDB database, as its own user (jhcis, or homc for
+    ''' the claim database behind the SQL Server stand-in).
+    ''' </summary>
+    Sub Maria(ByVal database As String, ByVal sql As String, ParamArray values As Object())
+        Dim user = If(database = "jhcis", "jhcis", "homc")
+        Using con As New MySqlConnection("Server=127.0.0.1;Database=" & database & ";User ID=" & user & ";Password=" & user & ";charset=utf8mb4")
+            con.Open()
+            Dim cmd As New MySqlCommand(sql, con)
+            For i = 0 To values.Length - 1
+                cmd.Parameters.AddWithValue("@p" & i, values(i))
+            Next
+            cmd.ExecuteNonQuery()
+        End Using
+    End Sub
+
+    ''' <summary>The program's command line, as My.Application gives it.</summary>
+    Sub SetCommandLine(ParamArray args As String())
+        GetType(ApplicationServices.ConsoleApplicationBase).GetProperty("InternalCommandLine", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic) _
+            .SetValue(Global.BillPrice_SSCD_RPST.My.MyProject.Application, New ObjectModel.ReadOnlyCollection(Of String)(args))
+    End Sub
+
+    ''' <summary>Shows a new main window as started with args.</summary>
+    Function StartWith(ParamArray args As String()) As Frm_Main
+        SetCommandLine(args)
+        Dim main As New Frm_Main()
+        main.Show()
+        Return main
+    End Function
 
     ''' <summary>The MDI child of type T that a menu click opened.</summary>
     Function Child(Of T As Form)(ByVal main As Form) As T
