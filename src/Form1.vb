@@ -152,7 +152,7 @@ Public Class Form1
 
     Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
 
-        Dim file As New System.IO.StreamReader("" + tbZipToOpen.Text + "", System.Text.Encoding.GetEncoding(874))
+        Using file As New System.IO.StreamReader("" + tbZipToOpen.Text + "", System.Text.Encoding.GetEncoding(874))
         Dim intRowIndex As Integer
         While file.Peek() <> -1 'Not habdle end of file
             Dim r As String = file.ReadLine
@@ -195,6 +195,7 @@ Public Class Form1
             DataGridView1.Item(27, intRowIndex).Value = chk(27)
             DataGridView1.Item(28, intRowIndex).Value = chk(28)
         End While
+        End Using
 
         ' The grid is never cleared, so this count includes rows from earlier loads.
         lblStatus.Text = "จำนวน " & (Me.DataGridView1.RowCount) & " รายการ"
@@ -214,7 +215,7 @@ Public Class Form1
 
         ' tbZipToOpen must hold the full path of the chosen file, not only the folder it starts
         ' with.
-        Dim file As New System.IO.StreamReader("" + tbZipToOpen.Text + "", System.Text.Encoding.GetEncoding(874))
+        Using file As New System.IO.StreamReader("" + tbZipToOpen.Text + "", System.Text.Encoding.GetEncoding(874))
 
         Dim cmd As New SqlCommand
         Dim con As New SqlConnection
@@ -291,6 +292,8 @@ Public Class Form1
 
             End With
         End While
+        con.Close()
+        End Using
 
     End Sub
 

@@ -115,8 +115,9 @@ Public Class Frm_MssqlTOtxt
             dt.Clear()
         End If
 
-        ' Cells are addressed by the loop index. Row i is the row just added only while the grid
-        ' held no rows when the load began.
+        ' Cells are addressed by the loop index. The grid is emptied first, so row i is the row
+        ' just added.
+        DataGridView2.Rows.Clear()
         For i As Integer = 0 To dt.Rows.Count - 1
             DataGridView2.Rows.Add()
             Dim r As Integer = i
@@ -172,6 +173,7 @@ Public Class Frm_MssqlTOtxt
             dt.Clear()
         End If
 
+        DataGridView3.Rows.Clear()
         For i As Integer = 0 To dt.Rows.Count - 1
             DataGridView3.Rows.Add()
             Dim r As Integer = i
@@ -239,6 +241,7 @@ Public Class Frm_MssqlTOtxt
 
         ' Later checks overwrite the row colour of earlier ones, so PowderBlue (93) wins over Plum
         ' (91), and Plum wins over Pink (98). The Error column still lists every failed code.
+        DataGridView4.Rows.Clear()
         For i = 0 To dt.Rows.Count - 1
             DataGridView4.Rows.Add()
             Dim r As Integer = i
@@ -317,6 +320,7 @@ Public Class Frm_MssqlTOtxt
             dt.Clear()
         End If
 
+        DataGridView5.Rows.Clear()
         For i As Integer = 0 To dt.Rows.Count - 1
             DataGridView5.Rows.Add()
             Dim r As Integer = i
@@ -368,6 +372,7 @@ Public Class Frm_MssqlTOtxt
             dt.Clear()
         End If
 
+        DataGridView6.Rows.Clear()
         For i As Integer = 0 To dt.Rows.Count - 1
             DataGridView6.Rows.Add()
             Dim r As Integer = i
@@ -424,6 +429,7 @@ Public Class Frm_MssqlTOtxt
             dt.Clear()
         End If
 
+        DataGridView7.Rows.Clear()
         For i As Integer = 0 To dt.Rows.Count - 1
             DataGridView7.Rows.Add()
             Dim r As Integer = i
@@ -528,9 +534,9 @@ Public Class Frm_MssqlTOtxt
         ' Must be set before GetMD5 runs, because GetMD5 hashes this path.
         tmpfileinfo = Filename
 
-        ' OpenOrCreate does not truncate. An existing longer file would keep its old trailing
-        ' bytes after the new content. The time-stamped folder keeps the file new.
-        Filestream2 = New System.IO.FileStream("" & strFolder & "\" & "BILLTRAN" & Val(DateTimePicker1.Value.Date.ToString("yyyyMMdd")) - 5430000 & ".TXT", IO.FileMode.OpenOrCreate, IO.FileAccess.Write)
+        ' Create empties an existing file, so a second export into the same folder leaves none of
+        ' the earlier file's bytes after the new content.
+        Filestream2 = New System.IO.FileStream("" & strFolder & "\" & "BILLTRAN" & Val(DateTimePicker1.Value.Date.ToString("yyyyMMdd")) - 5430000 & ".TXT", IO.FileMode.Create, IO.FileAccess.Write)
         ' Code page 874 is used for both template and output, so the checksum covers the bytes in
         ' that encoding.
         Dim StreamWriter2 As New System.IO.StreamWriter(Filestream2, System.Text.Encoding.GetEncoding(874))
@@ -787,7 +793,7 @@ Public Class Frm_MssqlTOtxt
 
         tmpfileinfo = Filename
 
-        Filestream2 = New System.IO.FileStream("" & strFolder & "\" & "BILLDISP" & Val(DateTimePicker1.Value.Date.ToString("yyyyMMdd")) - 5430000 & ".TXT", IO.FileMode.OpenOrCreate, IO.FileAccess.Write)
+        Filestream2 = New System.IO.FileStream("" & strFolder & "\" & "BILLDISP" & Val(DateTimePicker1.Value.Date.ToString("yyyyMMdd")) - 5430000 & ".TXT", IO.FileMode.Create, IO.FileAccess.Write)
         Dim StreamWriter2 As New System.IO.StreamWriter(Filestream2, System.Text.Encoding.GetEncoding(874))
 
         Filestream = New System.IO.FileStream("C:\IxvaRen\SSOP.txt", IO.FileMode.Open, IO.FileAccess.Read)
@@ -1046,7 +1052,7 @@ Public Class Frm_MssqlTOtxt
 
         tmpfileinfo = Filename
 
-        Filestream2 = New System.IO.FileStream("" & strFolder & "\" & "OPServices" & Val(DateTimePicker1.Value.Date.ToString("yyyyMMdd")) - 5430000 & ".TXT", IO.FileMode.OpenOrCreate, IO.FileAccess.Write)
+        Filestream2 = New System.IO.FileStream("" & strFolder & "\" & "OPServices" & Val(DateTimePicker1.Value.Date.ToString("yyyyMMdd")) - 5430000 & ".TXT", IO.FileMode.Create, IO.FileAccess.Write)
         Dim StreamWriter2 As New System.IO.StreamWriter(Filestream2, System.Text.Encoding.GetEncoding(874))
 
         Filestream = New System.IO.FileStream("C:\IxvaRen\SSOP.txt", IO.FileMode.Open, IO.FileAccess.Read)

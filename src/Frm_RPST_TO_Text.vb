@@ -291,8 +291,10 @@ Public Class Frm_RPST_TO_Text
             ' FileStream build the same path.
             tmpfileinfo = "" & tmplocationexport & "\" & tmplabelfile & "" & CInt(ComboBox1.Text) - 543 & "" & tmpmmtext & ".TXT"
 
-            Dim pFileAppend As New FileStream("" & tmplocationexport & "\" & tmplabelfile & "" & CInt(ComboBox1.Text) - 543 & "" & tmpmmtext & ".TXT", FileMode.OpenOrCreate, FileAccess.Write)
+            Dim pFileAppend As New FileStream("" & tmplocationexport & "\" & tmplabelfile & "" & CInt(ComboBox1.Text) - 543 & "" & tmpmmtext & ".TXT", FileMode.Create, FileAccess.Write)
             Dim sFile As New StreamWriter(pFileAppend, System.Text.Encoding.GetEncoding(874))
+            ' Closed in Finally, so a failed query leaves no writer open on the file.
+            Try
 
 
             '******MYSQL*****
@@ -328,6 +330,7 @@ Public Class Frm_RPST_TO_Text
             vAdapter3 = New MySqlDataAdapter(vSQL3, Conn)
             vDs3 = New DataSet
             vAdapter3.Fill(vDs3, "service")
+            Conn.Close()
 
             Dim varA, varB, varC, varD, varE, varF, varG, varH, varI, varJ, varK, varL, varM, varN, varO, varP, varQ, varR, varS, varT, varU, varV, varW, varX, varY, varZ, varAA, varAB, varAC, varAD As String
             Dim tmptext As String
@@ -410,7 +413,9 @@ Public Class Frm_RPST_TO_Text
                 sFile.WriteLine(EncodeUTF8(tmpcheck2))
 
             Next
-            sFile.Close()
+            Finally
+                sFile.Close()
+            End Try
             '**************
 
             MsgBox("ส่งออก ข้อมูล สำเร็จ")

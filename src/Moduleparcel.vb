@@ -21,6 +21,8 @@ Module Moduleparcel
 
         dt = New DataTable()
 
+        ' Closed in Finally, so a failed query still releases the connection.
+        Try
         With Comm
             .CommandType = CommandType.Text
             .CommandText = sqlConn
@@ -30,7 +32,9 @@ Module Moduleparcel
             ' the table stays usable.
             dt.Load(reader)
         End With
-        _ConnHomc.Close()
+        Finally
+            _ConnHomc.Close()
+        End Try
         Return dt
     End Function
     ''' <summary>
@@ -59,6 +63,8 @@ Module Moduleparcel
 
         dt = New DataTable()
 
+        ' Closed in Finally, so a failed query still releases the connection.
+        Try
         With Comm
             .CommandType = CommandType.Text
             .CommandText = sqlConn
@@ -66,7 +72,9 @@ Module Moduleparcel
             reader = .ExecuteReader()
             dt.Load(reader)
         End With
-        _ConnHomc.Close()
+        Finally
+            _ConnHomc.Close()
+        End Try
         Return dt
     End Function
     ''' <summary>

@@ -87,6 +87,8 @@ Public Class AdminTests
         PutClaims()
         Dim main = StartWith("/admin")
         Dim frm = OpenMd5(main)
+        ' Shown twice: the second preview replaces the first, each row with its own colour.
+        frm.Button2.PerformClick()
         frm.Button2.PerformClick()
 
         Assert.Equal("0007", CType(frm.DataGridView1.DataSource, DataTable).Rows.Cast(Of DataRow).Single()("SessionID"))
@@ -122,11 +124,21 @@ Public Class AdminTests
         For Each old In IO.Directory.GetDirectories("D:/SSOP_RPST")
             IO.Directory.Delete(old, True)
         Next
+        ' Longer files of an earlier export at the same time of day stand in each folder that this
+        ' export can take.
+        Dim start = DateTime.Now
+        For s = 0 To 30
+            Dim earlier = "D:/SSOP_RPST/10738_SSOPBIL_0007_01_20240315-" & start.AddSeconds(s).ToString("HHmmss")
+            IO.Directory.CreateDirectory(earlier)
+            For Each name In {"BILLTRAN", "BILLDISP", "OPServices"}
+                IO.File.WriteAllText(earlier & "/" & name & "20240315.TXT", String.Concat(Enumerable.Repeat("OLD ROW" & vbLf, 2000)))
+            Next
+        Next
         Dim main = StartWith("/admin")
         OpenMd5(main).Button1.PerformClick()
         main.Close()
 
-        Dim folder = IO.Directory.GetDirectories("D:/SSOP_RPST").Single()
+        Dim folder = IO.Directory.GetDirectories("D:/SSOP_RPST").Single(Function(d) IO.File.ReadAllText(d & "/BILLTRAN20240315.TXT").Contains("<?EndNote"))
         Assert.StartsWith("10738_SSOPBIL_0007_01_20240315-", IO.Path.GetFileName(folder))
         Assert.Equal({"BILLDISP20240315.TXT", "BILLTRAN20240315.TXT", "OPServices20240315.TXT"},
                      IO.Directory.GetFiles(folder).Select(Function(f) IO.Path.GetFileName(f)).OrderBy(Function(f) f, StringComparer.Ordinal).ToArray())
@@ -135,6 +147,7 @@ Public Class AdminTests
         For Each f In IO.Directory.GetFiles(folder)
             Dim bytes = IO.File.ReadAllBytes(f)
             Dim text = thai.GetString(bytes)
+            Assert.DoesNotContain("OLD ROW", text)
             Dim at = text.LastIndexOf("<?EndNote Checksum=""")
             Assert.True(at > 0, f)
             Dim md5 = BitConverter.ToString(Security.Cryptography.MD5.Create().ComputeHash(bytes, 0, at)).Replace("-", "")

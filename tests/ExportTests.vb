@@ -56,7 +56,8 @@ Public Class ExportTests
         PutVisits()
         Dim folder = IO.Path.GetFullPath("export")
         IO.Directory.CreateDirectory(folder)
-        IO.File.Delete(folder & "/10738202403.TXT")
+        ' A longer file of an earlier export of the month stands there.
+        IO.File.WriteAllText(folder & "/10738202403.TXT", String.Concat(Enumerable.Repeat("OLD ROW" & vbCrLf, 200)))
         Dim main = StartWith()
         Dim frm = OpenExport(main)
         frm.folderDlg.SelectedPath = folder
