@@ -244,13 +244,11 @@ Public Class Form1
             sb.Append("                          , @UnitPrice, @unitsellcode , @unitsellname , @drugtype, @chargeitem, @diagcode, @conti, @dxtype ")
             sb.Append("                          , @doctordiag, @dateupdate)")
 
-            Dim strSQL As String
-            strSQL = sb.ToString
             With cmd
                 ' The same command object is reused for every line. Without clearing, each
                 ' parameter name would be sent twice and the statement would fail.
                 .Parameters.Clear()
-                .CommandText = strSQL
+                .CommandText = sb.ToString
 
                 'Parameter
                 .Parameters.Add("@datacode", SqlDbType.Char).Value = chk(0)

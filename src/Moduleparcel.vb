@@ -91,12 +91,10 @@ Module Moduleparcel
     End Function
     Public NotInheritable Class StringExt
         Public Shared Function StringFromRight(ByVal StrTmp As String, ByVal strLength As Integer) As String
-            Dim int As Integer
             ' Takes part of the string only when strLength is positive and within the string's
             ' length. Otherwise the whole string comes back unchanged. A Nothing StrTmp throws
             ' only when strLength is positive.
-            int = If(strLength > 0 AndAlso StrTmp.Length >= strLength, 1, 0)
-            If int = 1 Then
+            If strLength > 0 AndAlso StrTmp.Length >= strLength Then
                 ' For "ABCDE" with 2, this is Substring(3, 2), giving "DE".
                 Return StrTmp.Substring(StrTmp.Length - strLength, strLength)
             Else
@@ -104,9 +102,7 @@ Module Moduleparcel
             End If
         End Function
         Public Shared Function StringFromLeft(ByVal StrTmp As String, ByVal strLength As Integer) As String
-            Dim int As Integer
-            int = If(strLength > 0 AndAlso StrTmp.Length >= strLength, 1, 0)
-            If int = 1 Then
+            If strLength > 0 AndAlso StrTmp.Length >= strLength Then
                 ' For "ABCDE" with 2, this gives "AB". With 9, the else branch returns "ABCDE".
                 Return StrTmp.Substring(0, strLength)
             Else
