@@ -1197,20 +1197,19 @@ Public Class Frm_MssqlTOtxt
 
         Dtitem = SQLDataReader_AT43("ComCenter", SQL, cmd)
 
-        ' Holds the Class, SvID, SL, CodeSet, Code and Desc values in that field order.
-        Dim tDispID, tdo, tpv, tsc, tVNO, tdc As String
+        Dim tClass, tSvID, tSL, tCodeSet, tCode, tDesc As String
         For i2 As Integer = 0 To Dtitem.Rows.Count - 1
 
-            tDispID = Dtitem.Rows(i2)("Class").ToString().Trim
-            tdo = Dtitem.Rows(i2)("SvID").ToString().Trim
-            tpv = Dtitem.Rows(i2)("SL").ToString().Trim
-            tsc = Dtitem.Rows(i2)("Codeset").ToString().Trim
-            tVNO = Dtitem.Rows(i2)("Code").ToString().Trim
-            tdc = Dtitem.Rows(i2)("Desc").ToString().Trim
+            tClass = Dtitem.Rows(i2)("Class").ToString().Trim
+            tSvID = Dtitem.Rows(i2)("SvID").ToString().Trim
+            tSL = Dtitem.Rows(i2)("SL").ToString().Trim
+            tCodeSet = Dtitem.Rows(i2)("Codeset").ToString().Trim
+            tCode = Dtitem.Rows(i2)("Code").ToString().Trim
+            tDesc = Dtitem.Rows(i2)("Desc").ToString().Trim
 
             ' Six pipe-joined fields per diagnosis, with no escaping, as in the other sections.
-            stBillt0 = "" & "" & tDispID & "" & "|" & "" & tdo & "" & "|" & "" & tpv & "" & "|" & "" & tsc & "" & "|" & "" & _
-            tVNO & "" & "|" & "" & tdc & ""
+            stBillt0 = "" & "" & tClass & "" & "|" & "" & tSvID & "" & "|" & "" & tSL & "" & "|" & "" & tCodeSet & "" & "|" & "" & _
+            tCode & "" & "|" & "" & tDesc & ""
 
             StreamWriter2.WriteLine(stBillt0)
         Next
