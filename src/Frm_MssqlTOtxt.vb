@@ -120,28 +120,27 @@ Public Class Frm_MssqlTOtxt
         DataGridView2.Rows.Clear()
         For i As Integer = 0 To dt.Rows.Count - 1
             DataGridView2.Rows.Add()
-            Dim r As Integer = i
-            DataGridView2.Item(0, r).Value = dt.Rows(i)("Station").ToString()
-            DataGridView2.Item(1, r).Value = dt.Rows(i)("Authcode").ToString()
-            DataGridView2.Item(2, r).Value = dt.Rows(i)("DTtran").ToString()
-            DataGridView2.Item(3, r).Value = dt.Rows(i)("Hcode").ToString()
-            DataGridView2.Item(4, r).Value = dt.Rows(i)("Invno").ToString()
-            DataGridView2.Item(5, r).Value = dt.Rows(i)("Billno").ToString()
-            DataGridView2.Item(6, r).Value = dt.Rows(i)("HN").ToString()
-            DataGridView2.Item(7, r).Value = dt.Rows(i)("MemberNo").ToString()
-            DataGridView2.Item(8, r).Value = dt.Rows(i)("Amount").ToString()
-            DataGridView2.Item(9, r).Value = dt.Rows(i)("Paid").ToString()
-            DataGridView2.Item(10, r).Value = dt.Rows(i)("VerCode").ToString()
-            DataGridView2.Item(11, r).Value = dt.Rows(i)("Tflag").ToString()
-            DataGridView2.Item(12, r).Value = dt.Rows(i)("Pid").ToString()
-            DataGridView2.Item(13, r).Value = dt.Rows(i)("Name").ToString()
-            DataGridView2.Item(14, r).Value = dt.Rows(i)("HMain").ToString()
-            DataGridView2.Item(15, r).Value = dt.Rows(i)("PayPlan").ToString()
-            DataGridView2.Item(16, r).Value = dt.Rows(i)("ClaimAmt").ToString()
-            DataGridView2.Item(17, r).Value = dt.Rows(i)("OtherPayplan").ToString()
-            DataGridView2.Item(18, r).Value = dt.Rows(i)("OtherPay").ToString()
+            DataGridView2.Item(0, i).Value = dt.Rows(i)("Station").ToString()
+            DataGridView2.Item(1, i).Value = dt.Rows(i)("Authcode").ToString()
+            DataGridView2.Item(2, i).Value = dt.Rows(i)("DTtran").ToString()
+            DataGridView2.Item(3, i).Value = dt.Rows(i)("Hcode").ToString()
+            DataGridView2.Item(4, i).Value = dt.Rows(i)("Invno").ToString()
+            DataGridView2.Item(5, i).Value = dt.Rows(i)("Billno").ToString()
+            DataGridView2.Item(6, i).Value = dt.Rows(i)("HN").ToString()
+            DataGridView2.Item(7, i).Value = dt.Rows(i)("MemberNo").ToString()
+            DataGridView2.Item(8, i).Value = dt.Rows(i)("Amount").ToString()
+            DataGridView2.Item(9, i).Value = dt.Rows(i)("Paid").ToString()
+            DataGridView2.Item(10, i).Value = dt.Rows(i)("VerCode").ToString()
+            DataGridView2.Item(11, i).Value = dt.Rows(i)("Tflag").ToString()
+            DataGridView2.Item(12, i).Value = dt.Rows(i)("Pid").ToString()
+            DataGridView2.Item(13, i).Value = dt.Rows(i)("Name").ToString()
+            DataGridView2.Item(14, i).Value = dt.Rows(i)("HMain").ToString()
+            DataGridView2.Item(15, i).Value = dt.Rows(i)("PayPlan").ToString()
+            DataGridView2.Item(16, i).Value = dt.Rows(i)("ClaimAmt").ToString()
+            DataGridView2.Item(17, i).Value = dt.Rows(i)("OtherPayplan").ToString()
+            DataGridView2.Item(18, i).Value = dt.Rows(i)("OtherPay").ToString()
             ' Column 19 is PayDate. No PayDate is selected, so it stays empty.
-            DataGridView2.Item(19, r).Value = ""
+            DataGridView2.Item(19, i).Value = ""
         Next
 
 
@@ -176,32 +175,31 @@ Public Class Frm_MssqlTOtxt
         DataGridView3.Rows.Clear()
         For i As Integer = 0 To dt.Rows.Count - 1
             DataGridView3.Rows.Add()
-            Dim r As Integer = i
             Dim Error95 As String
             Error95 = ""
             ' An item with BillMuad "3" and no dispensing row for its Invno is marked C_95 and
             ' coloured GreenYellow. Both values are compared as text, so "3" with padding does not
             ' match.
             If dt.Rows(i)("Dispid").ToString() = "" And dt.Rows(i)("BillMuad").ToString() = "3" Then
-                DataGridView3.Rows(r).DefaultCellStyle.BackColor = Color.GreenYellow
+                DataGridView3.Rows(i).DefaultCellStyle.BackColor = Color.GreenYellow
                 Error95 = "C_95"
             End If
-            DataGridView3.Item(0, r).Value = dt.Rows(i)("Invno").ToString()
-            DataGridView3.Item(1, r).Value = dt.Rows(i)("SvDate").ToString()
-            DataGridView3.Item(2, r).Value = dt.Rows(i)("BillMuad").ToString()
-            DataGridView3.Item(3, r).Value = dt.Rows(i)("LCCode").ToString()
-            DataGridView3.Item(4, r).Value = dt.Rows(i)("STDCode").ToString()
-            DataGridView3.Item(5, r).Value = dt.Rows(i)("Desc").ToString()
-            DataGridView3.Item(6, r).Value = dt.Rows(i)("QTY").ToString()
-            DataGridView3.Item(7, r).Value = dt.Rows(i)("UP").ToString()
-            DataGridView3.Item(8, r).Value = dt.Rows(i)("ChargeAmt").ToString()
-            DataGridView3.Item(9, r).Value = dt.Rows(i)("ClaimUP").ToString()
-            DataGridView3.Item(10, r).Value = dt.Rows(i)("ClaimAmount").ToString()
-            DataGridView3.Item(11, r).Value = dt.Rows(i)("SvRefID").ToString()
-            DataGridView3.Item(12, r).Value = dt.Rows(i)("ClaimCat").ToString()
+            DataGridView3.Item(0, i).Value = dt.Rows(i)("Invno").ToString()
+            DataGridView3.Item(1, i).Value = dt.Rows(i)("SvDate").ToString()
+            DataGridView3.Item(2, i).Value = dt.Rows(i)("BillMuad").ToString()
+            DataGridView3.Item(3, i).Value = dt.Rows(i)("LCCode").ToString()
+            DataGridView3.Item(4, i).Value = dt.Rows(i)("STDCode").ToString()
+            DataGridView3.Item(5, i).Value = dt.Rows(i)("Desc").ToString()
+            DataGridView3.Item(6, i).Value = dt.Rows(i)("QTY").ToString()
+            DataGridView3.Item(7, i).Value = dt.Rows(i)("UP").ToString()
+            DataGridView3.Item(8, i).Value = dt.Rows(i)("ChargeAmt").ToString()
+            DataGridView3.Item(9, i).Value = dt.Rows(i)("ClaimUP").ToString()
+            DataGridView3.Item(10, i).Value = dt.Rows(i)("ClaimAmount").ToString()
+            DataGridView3.Item(11, i).Value = dt.Rows(i)("SvRefID").ToString()
+            DataGridView3.Item(12, i).Value = dt.Rows(i)("ClaimCat").ToString()
             ' Column 13 is PayDate, left empty. Column 14 is the Error column.
-            DataGridView3.Item(13, r).Value = ""
-            DataGridView3.Item(14, r).Value = Error95
+            DataGridView3.Item(13, i).Value = ""
+            DataGridView3.Item(14, i).Value = Error95
         Next
 
     End Sub
@@ -244,7 +242,6 @@ Public Class Frm_MssqlTOtxt
         DataGridView4.Rows.Clear()
         For i = 0 To dt.Rows.Count - 1
             DataGridView4.Rows.Add()
-            Dim r As Integer = i
 
             Dim Error98, Error91, Error93 As String
             Error98 = ""
@@ -253,45 +250,45 @@ Public Class Frm_MssqlTOtxt
             ' Amounts are compared as text, so equal values in different formats, such as "100.00"
             ' and "100", count as a mismatch.
             If dt.Rows(i)("ChargeAmt").ToString() <> dt.Rows(i)("ClaimAmt").ToString() Then
-                DataGridView4.Rows(r).DefaultCellStyle.BackColor = Color.Pink
+                DataGridView4.Rows(i).DefaultCellStyle.BackColor = Color.Pink
                 Error98 = " 98 , B1, A4 "
             End If
             ' The stored Itemcnt must equal the number of joined item rows. For example, Itemcnt 3
             ' with two item rows gives 91.
             If dt.Rows(i)("Itemcnt").ToString() <> dt.Rows(i)("CountItem").ToString() Then
-                DataGridView4.Rows(r).DefaultCellStyle.BackColor = Color.Plum
+                DataGridView4.Rows(i).DefaultCellStyle.BackColor = Color.Plum
                 Error91 = " 91 "
             End If
             ' The header ChargeAmt must equal the item sum as text. The SUM can return a different
             ' number of decimals than the column, and that counts as a mismatch.
             If dt.Rows(i)("ChargeAmt").ToString() <> dt.Rows(i)("ChargeAmtItem").ToString() Then
-                DataGridView4.Rows(r).DefaultCellStyle.BackColor = Color.PowderBlue
+                DataGridView4.Rows(i).DefaultCellStyle.BackColor = Color.PowderBlue
                 Error93 = " 93 "
             End If
 
             ' The designer column headed ProviderID receives the ProviderlD value.
-            DataGridView4.Item(0, r).Value = dt.Rows(i)("ProviderlD").ToString()
-            DataGridView4.Item(1, r).Value = dt.Rows(i)("Dispid").ToString()
-            DataGridView4.Item(2, r).Value = dt.Rows(i)("Invno").ToString()
-            DataGridView4.Item(3, r).Value = dt.Rows(i)("HN").ToString()
-            DataGridView4.Item(4, r).Value = dt.Rows(i)("PID").ToString()
-            DataGridView4.Item(5, r).Value = dt.Rows(i)("Prescdt").ToString()
-            DataGridView4.Item(6, r).Value = dt.Rows(i)("Dispdt").ToString()
-            DataGridView4.Item(7, r).Value = dt.Rows(i)("Prescb").ToString()
-            DataGridView4.Item(8, r).Value = dt.Rows(i)("Itemcnt").ToString()
-            DataGridView4.Item(9, r).Value = dt.Rows(i)("ChargeAmt").ToString()
-            DataGridView4.Item(10, r).Value = dt.Rows(i)("ClaimAmt").ToString()
-            DataGridView4.Item(11, r).Value = dt.Rows(i)("Paid").ToString()
-            DataGridView4.Item(12, r).Value = dt.Rows(i)("OtherPay").ToString()
-            DataGridView4.Item(13, r).Value = dt.Rows(i)("Reimburser").ToString()
-            DataGridView4.Item(14, r).Value = dt.Rows(i)("BenefitPlan").ToString()
-            DataGridView4.Item(15, r).Value = dt.Rows(i)("DispeStat").ToString()
-            DataGridView4.Item(16, r).Value = dt.Rows(i)("SvID").ToString()
-            DataGridView4.Item(17, r).Value = dt.Rows(i)("DayCover").ToString()
-            DataGridView4.Item(18, r).Value = ""
+            DataGridView4.Item(0, i).Value = dt.Rows(i)("ProviderlD").ToString()
+            DataGridView4.Item(1, i).Value = dt.Rows(i)("Dispid").ToString()
+            DataGridView4.Item(2, i).Value = dt.Rows(i)("Invno").ToString()
+            DataGridView4.Item(3, i).Value = dt.Rows(i)("HN").ToString()
+            DataGridView4.Item(4, i).Value = dt.Rows(i)("PID").ToString()
+            DataGridView4.Item(5, i).Value = dt.Rows(i)("Prescdt").ToString()
+            DataGridView4.Item(6, i).Value = dt.Rows(i)("Dispdt").ToString()
+            DataGridView4.Item(7, i).Value = dt.Rows(i)("Prescb").ToString()
+            DataGridView4.Item(8, i).Value = dt.Rows(i)("Itemcnt").ToString()
+            DataGridView4.Item(9, i).Value = dt.Rows(i)("ChargeAmt").ToString()
+            DataGridView4.Item(10, i).Value = dt.Rows(i)("ClaimAmt").ToString()
+            DataGridView4.Item(11, i).Value = dt.Rows(i)("Paid").ToString()
+            DataGridView4.Item(12, i).Value = dt.Rows(i)("OtherPay").ToString()
+            DataGridView4.Item(13, i).Value = dt.Rows(i)("Reimburser").ToString()
+            DataGridView4.Item(14, i).Value = dt.Rows(i)("BenefitPlan").ToString()
+            DataGridView4.Item(15, i).Value = dt.Rows(i)("DispeStat").ToString()
+            DataGridView4.Item(16, i).Value = dt.Rows(i)("SvID").ToString()
+            DataGridView4.Item(17, i).Value = dt.Rows(i)("DayCover").ToString()
+            DataGridView4.Item(18, i).Value = ""
             ' Codes are appended in the order 98, 91, 93. For example, failing 98 and 93 gives "
             ' 98 , B1, A4  93 ".
-            DataGridView4.Item(19, r).Value = "" & Error98 & "" & Error91 & "" & Error93 & ""
+            DataGridView4.Item(19, i).Value = "" & Error98 & "" & Error91 & "" & Error93 & ""
 
         Next
 
@@ -323,28 +320,27 @@ Public Class Frm_MssqlTOtxt
         DataGridView5.Rows.Clear()
         For i As Integer = 0 To dt.Rows.Count - 1
             DataGridView5.Rows.Add()
-            Dim r As Integer = i
-            DataGridView5.Item(0, r).Value = dt.Rows(i)("DispID").ToString()
-            DataGridView5.Item(1, r).Value = dt.Rows(i)("PrdCat").ToString()
-            DataGridView5.Item(2, r).Value = dt.Rows(i)("Hospdrgid").ToString()
-            DataGridView5.Item(3, r).Value = dt.Rows(i)("DrgID").ToString()
-            DataGridView5.Item(4, r).Value = dt.Rows(i)("dfsCode").ToString()
-            DataGridView5.Item(5, r).Value = dt.Rows(i)("dfsText").ToString()
-            DataGridView5.Item(6, r).Value = dt.Rows(i)("Packsize").ToString()
-            DataGridView5.Item(7, r).Value = dt.Rows(i)("sigCode").ToString()
-            DataGridView5.Item(8, r).Value = dt.Rows(i)("sigText").ToString()
-            DataGridView5.Item(9, r).Value = dt.Rows(i)("Quantity").ToString()
-            DataGridView5.Item(10, r).Value = dt.Rows(i)("UnitPrice").ToString()
-            DataGridView5.Item(11, r).Value = dt.Rows(i)("ChargeAmt").ToString()
-            DataGridView5.Item(12, r).Value = dt.Rows(i)("ReimbPrice").ToString()
-            DataGridView5.Item(13, r).Value = dt.Rows(i)("ReimbAmt").ToString()
-            DataGridView5.Item(14, r).Value = dt.Rows(i)("PrdSeCode").ToString()
+            DataGridView5.Item(0, i).Value = dt.Rows(i)("DispID").ToString()
+            DataGridView5.Item(1, i).Value = dt.Rows(i)("PrdCat").ToString()
+            DataGridView5.Item(2, i).Value = dt.Rows(i)("Hospdrgid").ToString()
+            DataGridView5.Item(3, i).Value = dt.Rows(i)("DrgID").ToString()
+            DataGridView5.Item(4, i).Value = dt.Rows(i)("dfsCode").ToString()
+            DataGridView5.Item(5, i).Value = dt.Rows(i)("dfsText").ToString()
+            DataGridView5.Item(6, i).Value = dt.Rows(i)("Packsize").ToString()
+            DataGridView5.Item(7, i).Value = dt.Rows(i)("sigCode").ToString()
+            DataGridView5.Item(8, i).Value = dt.Rows(i)("sigText").ToString()
+            DataGridView5.Item(9, i).Value = dt.Rows(i)("Quantity").ToString()
+            DataGridView5.Item(10, i).Value = dt.Rows(i)("UnitPrice").ToString()
+            DataGridView5.Item(11, i).Value = dt.Rows(i)("ChargeAmt").ToString()
+            DataGridView5.Item(12, i).Value = dt.Rows(i)("ReimbPrice").ToString()
+            DataGridView5.Item(13, i).Value = dt.Rows(i)("ReimbAmt").ToString()
+            DataGridView5.Item(14, i).Value = dt.Rows(i)("PrdSeCode").ToString()
 
-            DataGridView5.Item(15, r).Value = dt.Rows(i)("Claimcont").ToString()
-            DataGridView5.Item(16, r).Value = dt.Rows(i)("ClaimCat").ToString()
-            DataGridView5.Item(17, r).Value = dt.Rows(i)("MultiDisp").ToString()
-            DataGridView5.Item(18, r).Value = dt.Rows(i)("SupplyFor").ToString()
-            DataGridView5.Item(19, r).Value = ""
+            DataGridView5.Item(15, i).Value = dt.Rows(i)("Claimcont").ToString()
+            DataGridView5.Item(16, i).Value = dt.Rows(i)("ClaimCat").ToString()
+            DataGridView5.Item(17, i).Value = dt.Rows(i)("MultiDisp").ToString()
+            DataGridView5.Item(18, i).Value = dt.Rows(i)("SupplyFor").ToString()
+            DataGridView5.Item(19, i).Value = ""
 
         Next
 
@@ -375,34 +371,33 @@ Public Class Frm_MssqlTOtxt
         DataGridView6.Rows.Clear()
         For i As Integer = 0 To dt.Rows.Count - 1
             DataGridView6.Rows.Add()
-            Dim r As Integer = i
-            DataGridView6.Item(0, r).Value = dt.Rows(i)("Invno").ToString()
-            DataGridView6.Item(1, r).Value = dt.Rows(i)("SvID").ToString()
-            DataGridView6.Item(2, r).Value = dt.Rows(i)("Class").ToString()
-            DataGridView6.Item(3, r).Value = dt.Rows(i)("Hcode").ToString()
+            DataGridView6.Item(0, i).Value = dt.Rows(i)("Invno").ToString()
+            DataGridView6.Item(1, i).Value = dt.Rows(i)("SvID").ToString()
+            DataGridView6.Item(2, i).Value = dt.Rows(i)("Class").ToString()
+            DataGridView6.Item(3, i).Value = dt.Rows(i)("Hcode").ToString()
             ' The preview shows the first 7 characters of Invno as HN. The export writes the
             ' stored HN column, so the two can differ.
-            DataGridView6.Item(4, r).Value = dt.Rows(i)("HN").ToString()
-            DataGridView6.Item(5, r).Value = dt.Rows(i)("Pid").ToString()
-            DataGridView6.Item(6, r).Value = dt.Rows(i)("CareAccount").ToString()
-            DataGridView6.Item(7, r).Value = dt.Rows(i)("TypeServ").ToString()
+            DataGridView6.Item(4, i).Value = dt.Rows(i)("HN").ToString()
+            DataGridView6.Item(5, i).Value = dt.Rows(i)("Pid").ToString()
+            DataGridView6.Item(6, i).Value = dt.Rows(i)("CareAccount").ToString()
+            DataGridView6.Item(7, i).Value = dt.Rows(i)("TypeServ").ToString()
             ' Typeln (lowercase l) is the column name as queried. It fills the column headed
             ' TypeIn.
-            DataGridView6.Item(8, r).Value = dt.Rows(i)("Typeln").ToString()
-            DataGridView6.Item(9, r).Value = dt.Rows(i)("TypeOut").ToString()
-            DataGridView6.Item(10, r).Value = dt.Rows(i)("DTAppoint").ToString()
-            DataGridView6.Item(11, r).Value = dt.Rows(i)("SvPID").ToString()
-            DataGridView6.Item(12, r).Value = dt.Rows(i)("Clinic").ToString()
-            DataGridView6.Item(13, r).Value = dt.Rows(i)("BegDT").ToString()
-            DataGridView6.Item(14, r).Value = dt.Rows(i)("EndDT").ToString()
-            DataGridView6.Item(15, r).Value = dt.Rows(i)("LcCode").ToString()
-            DataGridView6.Item(16, r).Value = dt.Rows(i)("CodeSet").ToString()
-            DataGridView6.Item(17, r).Value = dt.Rows(i)("STDCode").ToString()
-            DataGridView6.Item(18, r).Value = dt.Rows(i)("SvCharge").ToString()
-            DataGridView6.Item(19, r).Value = dt.Rows(i)("Completion").ToString()
-            DataGridView6.Item(20, r).Value = dt.Rows(i)("SvTxCode").ToString()
-            DataGridView6.Item(21, r).Value = dt.Rows(i)("ClaimCat").ToString()
-            DataGridView6.Item(22, r).Value = ""
+            DataGridView6.Item(8, i).Value = dt.Rows(i)("Typeln").ToString()
+            DataGridView6.Item(9, i).Value = dt.Rows(i)("TypeOut").ToString()
+            DataGridView6.Item(10, i).Value = dt.Rows(i)("DTAppoint").ToString()
+            DataGridView6.Item(11, i).Value = dt.Rows(i)("SvPID").ToString()
+            DataGridView6.Item(12, i).Value = dt.Rows(i)("Clinic").ToString()
+            DataGridView6.Item(13, i).Value = dt.Rows(i)("BegDT").ToString()
+            DataGridView6.Item(14, i).Value = dt.Rows(i)("EndDT").ToString()
+            DataGridView6.Item(15, i).Value = dt.Rows(i)("LcCode").ToString()
+            DataGridView6.Item(16, i).Value = dt.Rows(i)("CodeSet").ToString()
+            DataGridView6.Item(17, i).Value = dt.Rows(i)("STDCode").ToString()
+            DataGridView6.Item(18, i).Value = dt.Rows(i)("SvCharge").ToString()
+            DataGridView6.Item(19, i).Value = dt.Rows(i)("Completion").ToString()
+            DataGridView6.Item(20, i).Value = dt.Rows(i)("SvTxCode").ToString()
+            DataGridView6.Item(21, i).Value = dt.Rows(i)("ClaimCat").ToString()
+            DataGridView6.Item(22, i).Value = ""
         Next
 
 
@@ -432,15 +427,14 @@ Public Class Frm_MssqlTOtxt
         DataGridView7.Rows.Clear()
         For i As Integer = 0 To dt.Rows.Count - 1
             DataGridView7.Rows.Add()
-            Dim r As Integer = i
-            DataGridView7.Item(0, r).Value = dt.Rows(i)("Class").ToString()
-            DataGridView7.Item(1, r).Value = dt.Rows(i)("SvID").ToString()
-            DataGridView7.Item(2, r).Value = dt.Rows(i)("SL").ToString()
-            DataGridView7.Item(3, r).Value = dt.Rows(i)("CodeSet").ToString()
-            DataGridView7.Item(4, r).Value = dt.Rows(i)("Code").ToString()
-            DataGridView7.Item(5, r).Value = dt.Rows(i)("Desc").ToString()
+            DataGridView7.Item(0, i).Value = dt.Rows(i)("Class").ToString()
+            DataGridView7.Item(1, i).Value = dt.Rows(i)("SvID").ToString()
+            DataGridView7.Item(2, i).Value = dt.Rows(i)("SL").ToString()
+            DataGridView7.Item(3, i).Value = dt.Rows(i)("CodeSet").ToString()
+            DataGridView7.Item(4, i).Value = dt.Rows(i)("Code").ToString()
+            DataGridView7.Item(5, i).Value = dt.Rows(i)("Desc").ToString()
             ' Column 6 is PayDate, left empty. BegDT is selected but not displayed.
-            DataGridView7.Item(6, r).Value = ""
+            DataGridView7.Item(6, i).Value = ""
         Next
 
 
@@ -629,7 +623,6 @@ Public Class Frm_MssqlTOtxt
 
         DtHeader = SQLDataReader_AT43("ComCenter", SQL, cmd)
 
-        Dim sthe0 As String
         Dim stBillt0 As String
         Dim vStation, vAuthcode, vRefno, vHcode, vInvno, vBillno, vHN, vMemberNo, vAmount, vPaid, vVerCode As String
         Dim vTflag, vPid, vName, vHMain, vPayPlan, vCliamAmt, vOtherPayplan, vOtherPay As String
@@ -658,11 +651,10 @@ Public Class Frm_MssqlTOtxt
 
             ' Fields are trimmed and joined with '|' with no escaping. A value containing '|'
             ' shifts every later field, and a null column becomes an empty field.
-            sthe0 = "" & "" & vStation & "" & "|" & "" & vAuthcode & "" & "|" & "" & vRefno & "" & "|" & "" & vHcode & "" & "|" & "" & _
+            stBillt0 = "" & "" & vStation & "" & "|" & "" & vAuthcode & "" & "|" & "" & vRefno & "" & "|" & "" & vHcode & "" & "|" & "" & _
             vInvno & "" & "|" & "" & vBillno & "" & "|" & "" & vHN & "" & "|" & "" & vMemberNo & "" & "|" & "" & vAmount & "" & "|" & "" & _
             vPaid & "" & "|" & "" & vVerCode & "" & "|" & "" & vTflag & "" & "|" & "" & vPid & "" & "|" & "" & vName & "" & "|" & "" & _
             vHMain & "" & "|" & "" & vPayPlan & "" & "|" & "" & vCliamAmt & "" & "|" & "" & vOtherPayplan & "" & "|" & "" & vOtherPay & ""
-            stBillt0 = sthe0
 
             StreamWriter2.WriteLine(stBillt0)
         Next
@@ -883,7 +875,6 @@ Public Class Frm_MssqlTOtxt
 
         DtHeader = SQLDataReader_AT43("ComCenter", SQL, cmd)
 
-        Dim sthe0 As String
         Dim stBillt0 As String
         Dim vProviderlD, vDispid, vInvno, vHN, vPID, vPrescdt, vDispdt, vPrescb, vItemcnt, vChargeAmt, vClaimAmt As String
         Dim vPaid, vOtherPay, vReimburser, vBenefitPlan, vDispeStat, vSvID, vDayCover As String
@@ -912,12 +903,11 @@ Public Class Frm_MssqlTOtxt
 
             ' The field order here sets the file layout. ProviderlD is written first and DayCover
             ' last.
-            sthe0 = "" & "" & vProviderlD & "" & "|" & "" & vDispid & "" & "|" & "" & vInvno & "" & "|" & "" & vHN & _
+            stBillt0 = "" & "" & vProviderlD & "" & "|" & "" & vDispid & "" & "|" & "" & vInvno & "" & "|" & "" & vHN & _
             "" & "|" & "" & vPID & "" & "|" & "" & vPrescdt & "" & "|" & "" & vDispdt & "" & "|" & "" & vPrescb & "" & "|" & _
             "" & vItemcnt & "" & "|" & "" & vChargeAmt & "" & "|" & "" & vClaimAmt & "" & "|" & "" & vPaid & "" & "|" & "" & vOtherPay & "" & "|" & "" & _
             vReimburser & "" & "|" & "" & vBenefitPlan & "" & "|" & "" & vDispeStat & "" & "|" & "" & vSvID & "" & "|" & "" & _
             vDayCover & ""
-            stBillt0 = sthe0
             StreamWriter2.WriteLine(stBillt0)
         Next
         ' Copies </Dispensing> and stops at <DispensedItems>, where the item rows go.
@@ -1131,7 +1121,6 @@ Public Class Frm_MssqlTOtxt
 
         DtHeader = SQLDataReader_AT43("ComCenter", SQL, cmd)
 
-        Dim sthe0 As String
         Dim stBillt0 As String
         Dim vInvno, vSvID, vClass, vHcode, vHN, vPid, vCareAccount, vTypeServ, vTypeIn, vTypeOut, vDtAppoint As String
         Dim vSvPID, vClinic, vBegDT, vEndDT, vLcCode, vCodeSet, vSTDCode, vSvCharge, vCompletion, vSvTxCode, vClaimCat As String
@@ -1161,12 +1150,11 @@ Public Class Frm_MssqlTOtxt
             vSvTxCode = DtHeader.Rows(i2)("SvTxCode").ToString().Trim
             vClaimCat = DtHeader.Rows(i2)("ClaimCat").ToString().Trim
 
-            sthe0 = "" & "" & vInvno & "" & "|" & "" & vSvID & "" & "|" & "" & vClass & "" & "|" & "" & vHcode & "" & "|" & "" & _
+            stBillt0 = "" & "" & vInvno & "" & "|" & "" & vSvID & "" & "|" & "" & vClass & "" & "|" & "" & vHcode & "" & "|" & "" & _
             vHN & "" & "|" & "" & vPid & "" & "|" & "" & vCareAccount & "" & "|" & "" & vTypeServ & "" & "|" & "" & vTypeIn & "" & "|" & "" & _
             vTypeOut & "" & "|" & "" & vDtAppoint & "" & "|" & "" & vSvPID & "" & "|" & "" & vClinic & "" & "|" & "" & vBegDT & "" & "|" & "" & _
             vEndDT & "" & "|" & "" & vLcCode & "" & "|" & "" & vCodeSet & "" & "|" & "" & vSTDCode & "" & "|" & "" & vSvCharge & "" & "|" & "" & _
             vCompletion & "" & "|" & "" & vSvTxCode & "" & "|" & "" & vClaimCat & ""
-            stBillt0 = sthe0
             StreamWriter2.WriteLine(stBillt0)
         Next
         While StreamReader2.Peek >= 0
